@@ -63,6 +63,7 @@ Public Class TextTrans
         sourceBox.Properties.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("中文翻译成粤语", "9", -1))
         sourceBox.Properties.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("粤语翻译成中文", "10", -1))
         sourceBox.Properties.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("中文翻译成韩文", "11", -1))
+        sourceBox.Properties.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("韩文翻译成中文", "12", -1))
         sourceBox.Properties.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("英文翻译成德语", "13", -1))
         sourceBox.Properties.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("德语翻译成英文", "14", -1))
         sourceBox.Properties.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("中文翻译成日文", "15", -1))

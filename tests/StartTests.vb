@@ -28,6 +28,6 @@ Public Class StartTests
     Sub Start_opens_TextTranslate_with_stored_app_and_Chinese_source_and_with_argument_TextTrans_the_type_form()
         Assert.Equal("TextTranslate: 16 sources, zh 中文; app 2000002 test_key; targets de en es fr id it jp kr ms pt ru th tr vi, chosen: False",
                      Start())
-        Assert.Equal("TextTrans: 16 sources, 0 自动识别（中英文互转）", Start("TextTrans"))
+        Assert.Equal("TextTrans: 17 sources, 0 自动识别（中英文互转）", Start("TextTrans"))
     End Sub
 End Class

@@ -64,13 +64,13 @@ Public Module Platform
         Return JsonConvert.SerializeObject(New With {.ret = ret, .msg = msg, .data = New Object()})
     End Function
 
+    Private Const Unreserved As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789-_."
+
     ''' <summary>
     ''' The docs' sign: every parameter but sign, sorted by key, as key=value with the value
     ''' URL-encoded in UTF-8 (upper-case hex, space as "+"), joined by "&amp;", then
     ''' "&amp;app_key=" and the key; the upper-case MD5 of that.
     ''' </summary>
-    Private Const Unreserved As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789-_."
-
     Private Function Sign(form As Dictionary(Of String, String), appKey As String) As String
         Dim joined As New StringBuilder()
         For Each key As String In form.Keys.Where(Function(k) k <> "sign").OrderBy(Function(k) k, StringComparer.Ordinal)

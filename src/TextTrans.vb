@@ -17,7 +17,7 @@ Public Class TextTrans
         sourceBox.Select()
         ' Runs after InitializeComponent because it discards the designer's combo items and the
         ' designer's starting EditValue of 6.
-        LoadSouceBox()
+        LoadSourceBox()
     End Sub
 
     Private nlp As MD_NLP
@@ -26,7 +26,7 @@ Public Class TextTrans
     ''' <summary>
     ''' 加载源语言下拉
     ''' </summary>
-    Private Sub LoadSouceBox()
+    Private Sub LoadSourceBox()
 
         '参考：https://ai.qq.com/doc/nlptrans.shtml
         '0:自动识别

@@ -32,7 +32,7 @@ Public Class TextTranslate
         App_KeyBox.Text = md.app_key
 
         sourceBox.Select()
-        LoadSouceBox()
+        LoadSourceBox()
     End Sub
 
 
@@ -41,7 +41,7 @@ Public Class TextTranslate
     ''' <summary>
     ''' 加载源语言下拉框
     ''' </summary>
-    Private Sub LoadSouceBox()
+    Private Sub LoadSourceBox()
 
         ' Detach the change handler while the list is rebuilt, so clearing items and setting the
         ' index do not each rebuild the target list. In VB, RemoveHandler on a handler that is not
@@ -288,7 +288,7 @@ Public Class TextTranslate
     End Sub
 
     ''' <summary>
-    ''' This handler is wired with AddHandler rather than Handles so that LoadSouceBox can detach it
+    ''' This handler is wired with AddHandler rather than Handles so that LoadSourceBox can detach it
     ''' during a rebuild.
     ''' </summary>
     Private Sub sourceBox_SelectedIndexChanged(sender As Object, e As EventArgs)

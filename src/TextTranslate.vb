@@ -46,7 +46,7 @@ Public Class TextTranslate
         ' Detach the change handler while the list is rebuilt, so clearing items and setting the
         ' index do not each rebuild the target list. In VB, RemoveHandler on a handler that is not
         ' attached does nothing, so the first call is harmless.
-        RemoveHandler sourceBox.EditValueChanged, AddressOf sourceBox_SelectedIndexChanged
+        RemoveHandler sourceBox.EditValueChanged, AddressOf sourceBox_EditValueChanged
         ' Clearing drops the items set in the designer, so only the language codes added below
         ' remain.
         sourceBox.Properties.Items.Clear()
@@ -77,7 +77,7 @@ Public Class TextTranslate
 
         ' Attach the handler only after the rebuild. Because it is always removed first, calling
         ' this method again never attaches it twice.
-        AddHandler sourceBox.EditValueChanged, AddressOf sourceBox_SelectedIndexChanged
+        AddHandler sourceBox.EditValueChanged, AddressOf sourceBox_EditValueChanged
     End Sub
 
     ''' <summary>
@@ -291,7 +291,7 @@ Public Class TextTranslate
     ''' This handler is wired with AddHandler rather than Handles so that LoadSourceBox can detach it
     ''' during a rebuild.
     ''' </summary>
-    Private Sub sourceBox_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub sourceBox_EditValueChanged(sender As Object, e As EventArgs)
         LoadTargetBox()
     End Sub
 #End Region
